@@ -13,6 +13,24 @@ namespace CTHTMLLib
     public interface _DctHtml
     {
         /// <summary>
+        /// The properties use the stock ids for Enabled (-514) and BackColor (-501) and the
+        /// control's own ids 1 to 5; colours travel as OLE colours.
+        /// </summary>
+        [DispId(-514)]
+        bool Enabled { get; set; }
+        [DispId(-501)]
+        uint BackColor { get; set; }
+        [DispId(1)]
+        bool ViewVisible { get; set; }
+        [DispId(2)]
+        enumBorder BorderType { get; set; }
+        [DispId(3)]
+        uint BorderColor { get; set; }
+        [DispId(4)]
+        int hWnd { get; set; }
+        [DispId(5)]
+        bool Offline { get; set; }
+        /// <summary>
         /// DispIds start at 6 and run consecutively through 0x19; the lower ids are not used by
         /// this interface's methods.
         /// </summary>
@@ -114,6 +132,34 @@ namespace CTHTMLLib
     }
 
     /// <summary>
+    /// The events of _DctHtmlEvents as .NET events, one per callback, with the delegates below.
+    /// </summary>
+    [ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public interface _DctHtmlEvents_Event
+    {
+        event _DctHtmlEvents_AfterNavigateEventHandler AfterNavigate;
+        event _DctHtmlEvents_BeforeNavigateEventHandler BeforeNavigate;
+        event _DctHtmlEvents_ProgressChangeEventHandler ProgressChange;
+        event _DctHtmlEvents_DownloadBeginEventHandler DownloadBegin;
+        event _DctHtmlEvents_DownloadCompleteEventHandler DownloadComplete;
+        event _DctHtmlEvents_FirstDrawEventHandler FirstDraw;
+        event _DctHtmlEvents_DocumentCompleteEventHandler DocumentComplete;
+        event _DctHtmlEvents_TitleChangeEventHandler TitleChange;
+        event _DctHtmlEvents_CommandStateChangeEventHandler CommandStateChange;
+        event _DctHtmlEvents_PropertyChangeEventHandler PropertyChange;
+        event _DctHtmlEvents_StatusTextChangeEventHandler StatusTextChange;
+    }
+
+    /// <summary>
+    /// The coclass interface: the viewer's methods, properties and events under one name, created
+    /// as ctHtmlClass.
+    /// </summary>
+    [ComImport, Guid("1747CFA4-A126-11D2-8383-8A93DAC50EC4"), CoClass(typeof(ctHtmlClass))]
+    public interface ctHtml : _DctHtml, _DctHtmlEvents_Event
+    {
+    }
+
+    /// <summary>
     /// Delegates mirror each event signature one to one and are hidden from COM, so they are used
     /// only on the managed side when subscribing to events.
     /// </summary>
@@ -161,6 +207,31 @@ namespace CTHTMLLib
     [ComImport, ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("CTHTMLLib._DctHtmlEvents\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed), Guid("1747CFA6-A126-11D2-8383-8A93DAC50EC4")]
     public class ctHtmlClass : _DctHtml, ctHtml, _DctHtmlEvents_Event
     {
+        [DispId(-514)]
+        public virtual extern bool Enabled { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-501)]
+        public virtual extern uint BackColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(1)]
+        public virtual extern bool ViewVisible { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(2)]
+        public virtual extern enumBorder BorderType { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(3)]
+        public virtual extern uint BorderColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(4)]
+        public virtual extern int hWnd { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(5)]
+        public virtual extern bool Offline { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        public virtual extern event _DctHtmlEvents_AfterNavigateEventHandler AfterNavigate;
+        public virtual extern event _DctHtmlEvents_BeforeNavigateEventHandler BeforeNavigate;
+        public virtual extern event _DctHtmlEvents_ProgressChangeEventHandler ProgressChange;
+        public virtual extern event _DctHtmlEvents_DownloadBeginEventHandler DownloadBegin;
+        public virtual extern event _DctHtmlEvents_DownloadCompleteEventHandler DownloadComplete;
+        public virtual extern event _DctHtmlEvents_FirstDrawEventHandler FirstDraw;
+        public virtual extern event _DctHtmlEvents_DocumentCompleteEventHandler DocumentComplete;
+        public virtual extern event _DctHtmlEvents_TitleChangeEventHandler TitleChange;
+        public virtual extern event _DctHtmlEvents_CommandStateChangeEventHandler CommandStateChange;
+        public virtual extern event _DctHtmlEvents_PropertyChangeEventHandler PropertyChange;
+        public virtual extern event _DctHtmlEvents_StatusTextChangeEventHandler StatusTextChange;
         /// <summary>
         /// PreserveSig with InternalCall means the runtime dispatches by DispId, so each DispId
         /// here must equal the one declared in _DctHtml or calls reach the wrong member.

@@ -54,6 +54,8 @@ Partial Public Class Form1
 
 
             strResult = fncConvertFeetAndInchesToDecimal(strResult, False)
+            ' The shown value is also the operand that is reformatted and logged below.
+            strValue1 = strResult
 
         Else
             strValue1 = TextBox1.Text
@@ -648,7 +650,7 @@ Partial Public Class Form1
             MenuItem24.Checked = True
         End If
 
-        SaveSetting("TelreNix", "Calculator", "HideToTray", MenuItem24.Checked.ToString)
+        SaveSetting("TelreNix", "Calculator", "HideAfterCopy", MenuItem24.Checked.ToString)
 
     End Sub
 

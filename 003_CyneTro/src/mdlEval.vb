@@ -149,7 +149,7 @@ err_parse:
                 Exit Function
             End If
             num2op = GetNumFrom(Len(num1) + 1, expr)
-            If Sgn(Val(num2op)) < 0 Then
+            If Math.Sign(Val(num2op)) < 0 Then
                 sign = "-"
             Else
                 sign = "+"
