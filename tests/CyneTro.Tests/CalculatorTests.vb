@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 Public Class CalculatorTests
 
     Private Shared Sub Calculate(ByVal form As Form1)
@@ -178,6 +180,12 @@ Public Class CalculatorTests
         form.MenuItem30.PerformClick()
         Assert.False(form.Visible)
         form.MenuItem30.PerformClick()
+        Assert.True(form.Visible)
+        ' A left click on the tray icon does the same.
+        Dim trayClick = Sub() GetType(NotifyIcon).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.NotifyIcon1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        trayClick()
+        Assert.False(form.Visible)
+        trayClick()
         Assert.True(form.Visible)
 
         ' Close To Tray hides the window instead of closing it, and Exit still closes it.
