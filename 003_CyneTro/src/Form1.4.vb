@@ -852,6 +852,7 @@ Partial Public Class Form1
         SaveSetting("TelreNix", "Calculator", "LocationX", Location.X)
         SaveSetting("TelreNix", "Calculator", "LocationY", Location.Y)
 
+        MenuItem22.Checked = False
         Application.Exit()
 
     End Sub
