@@ -52,7 +52,6 @@ Public Class LicenceTests
 
     <Fact>
     Public Sub AboutShowsTheVersionAndLicenceNumber()
-        ResetSettings()
         Dim form As Form1 = StartCalculator()
         Dim strAbout As String = ""
         Dim bolCodeShown As Boolean = True
