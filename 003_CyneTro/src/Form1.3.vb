@@ -563,7 +563,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' With close to tray on, closing only hides the form, so size and location are written only on
-    ''' a real close.
+    ''' a real close, and not while the form is minimized.
     ''' </summary>
     Private Sub Form1_Closing(ByVal eventSender As System.Object, ByVal eventArgs As CancelEventArgs) Handles Me.Closing
 
@@ -572,7 +572,7 @@ Partial Public Class Form1
             eventArgs.Cancel = True
             Me.Hide()
 
-        Else
+        ElseIf Me.WindowState <> FormWindowState.Minimized Then
 
             SaveSetting("TelreNix", "Calculator", "SizeWidth", Me.Size.Width.ToString)
             SaveSetting("TelreNix", "Calculator", "SizeHeight", Me.Size.Height.ToString)

@@ -30,6 +30,7 @@ Partial Public Class Form1
         Dim strValue1 As String
         Dim strValue2 As String
         Dim strResult As String
+        Dim bolReformat As Boolean = (strOperator = "")
 
         strValue1 = ""
         strResult = ""
@@ -54,7 +55,7 @@ Partial Public Class Form1
 
 
             strResult = fncConvertFeetAndInchesToDecimal(strResult, False)
-            ' The shown value is also the operand that is reformatted and logged below.
+            ' The shown value is also the operand that is reformatted below.
             strValue1 = strResult
 
         Else
@@ -145,14 +146,14 @@ Partial Public Class Form1
 
         ' A finished calculation logs the last operand, a rule line, the result and two blank
         ' lines that separate it from the next one. Other operators log the operand followed by
-        ' its operator.
-        If strOperator = "=" Then
+        ' its operator. A reformat only shows the value again and logs nothing.
+        If strOperator = "=" And Not bolReformat Then
             ListBox1.Items.Add(strValue1)
             ListBox1.Items.Add("--------------------")
             ListBox1.Items.Add("=  " & strResult)
             ListBox1.Items.Add("")
             ListBox1.Items.Add("")
-        ElseIf strValue1 <> "" Then
+        ElseIf strValue1 <> "" And Not bolReformat Then
             ListBox1.Items.Add(strValue1 & "  " & strOperator)
         End If
         ' Keeps the newest tape line selected so the list scrolls to it. With an empty tape this
@@ -845,12 +846,14 @@ Partial Public Class Form1
 
     Private Sub MenuItem37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem37.Click
 
-        ' Saved before Application.Exit closes the forms. The numbers are passed in and stored as
-        ' text.
-        SaveSetting("TelreNix", "Calculator", "SizeWidth", Size.Width)
-        SaveSetting("TelreNix", "Calculator", "SizeHeight", Size.Height)
-        SaveSetting("TelreNix", "Calculator", "LocationX", Location.X)
-        SaveSetting("TelreNix", "Calculator", "LocationY", Location.Y)
+        ' Saved before Application.Exit closes the forms, unless the form is minimized. The numbers
+        ' are passed in and stored as text.
+        If WindowState <> FormWindowState.Minimized Then
+            SaveSetting("TelreNix", "Calculator", "SizeWidth", Size.Width)
+            SaveSetting("TelreNix", "Calculator", "SizeHeight", Size.Height)
+            SaveSetting("TelreNix", "Calculator", "LocationX", Location.X)
+            SaveSetting("TelreNix", "Calculator", "LocationY", Location.Y)
+        End If
 
         MenuItem22.Checked = False
         Application.Exit()

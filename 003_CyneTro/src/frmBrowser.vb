@@ -139,9 +139,11 @@ Public Class frmBrowser
 
     ''' <summary>
     ''' Closing runs before Closed, while Size and Location still hold the window's last values;
-    ''' Load reads these same four keys back.
+    ''' Load reads these same four keys back. A minimized window keeps the values saved before.
     ''' </summary>
     Private Sub frmBrowser_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+
+        If Me.WindowState = FormWindowState.Minimized Then Exit Sub
 
         Call SaveSetting("TelreNix", "Browser", "SizeWidth", Me.Size.Width)
         Call SaveSetting("TelreNix", "Browser", "SizeHeight", Me.Size.Height)

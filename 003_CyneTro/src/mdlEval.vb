@@ -149,13 +149,13 @@ err_parse:
                 Exit Function
             End If
             num2op = GetNumFrom(Len(num1) + 1, expr)
-            If Math.Sign(Val(num2op)) < 0 Then
+            If Left$(Trim$(num2op), 1) = "-" Then
                 sign = "-"
             Else
                 sign = "+"
             End If
             pos = InStr(Len(num1), expr, sign)
-            count = Len(num1) + Len(num2op)
+            count = pos + Len(GetNumFrom(pos + 1, expr))
             num2op = Eval(GetNumFrom(pos + 1, expr), sign, num1)
             expr = Left$(expr, num1pos - 1) & num2op & Right$(expr, Len(expr) - count)
             solveFor = expr
@@ -170,7 +170,7 @@ err_parse:
                 LCase(tmpchar) = "e" Then
                 num1 = tmpchar & num1
             ElseIf (tmpchar = "-" Or tmpchar = "+") And count - 1 > 0 Then
-                If Mid$(expr, count - 1, 1) = "e" Then
+                If LCase(Mid$(expr, count - 1, 1)) = "e" Then
                     num1 = tmpchar & num1
                 Else
                     num1pos = count + 1

@@ -9,8 +9,8 @@ Friend Module mdlGlobal
     Public strSize As System.Drawing.Size
     Public strLocation As System.Drawing.Point
 
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     'Application globals
     Public intUnitType As Integer = 0, intRound As Integer = 16
@@ -40,8 +40,10 @@ Friend Module mdlGlobal
 
         strEvalNumber = Trim(strNumber)
         strEvalNumber = Replace(strEvalNumber, " ", "")
+        ' A minus sign belongs to the whole value, so "-1'-6"" is 18 inches negated, not -12 + 6.
+        If strEvalNumber Like "-*" Then Return -fncConvertFeetAndInchesToDecimal(Mid(strEvalNumber, 2), bolDecimalFeet)
 
-        If strEvalNumber Like "*""#*/#*" Then strEvalNumber = Replace(strEvalNumber, """", "+(") & ")" Else If strEvalNumber Like "*""" Then Replace(strEvalNumber, """", "")
+        If strEvalNumber Like "*""#*/#*" Then strEvalNumber = Replace(strEvalNumber, """", "+(") & ")" Else If strEvalNumber Like "*""" Then strEvalNumber = Replace(strEvalNumber, """", "")
         ' Only feet, with one character after the quote: "5'-" becomes "(5*12)".
         If strEvalNumber Like "*'?" Then strEvalNumber = "(" & Replace(strEvalNumber, "'-", "*12)")
         If strEvalNumber Like "*'?#*" Then strEvalNumber = "(" & Replace(strEvalNumber, "'-", "*12)" & "+")

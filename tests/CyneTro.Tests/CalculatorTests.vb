@@ -19,6 +19,10 @@ Public Class CalculatorTests
         Press(form, form.Button2, form.ButtonPlus, form.Button3, form.ButtonTimes, form.Button4, form.ButtonEquals)
         Assert.Equal("=   1'-8""", form.TextBox1.Text)
 
+        ' A negative result carries on whole: -1'-6" + 1" is -1'-5".
+        Press(form, form.Button2, form.ButtonMinus, form.Button2, form.Button0, form.ButtonEquals, form.ButtonPlus, form.Button1, form.ButtonEquals)
+        Assert.Equal("=   -1'-5""", form.TextBox1.Text)
+
         Press(form, form.Button7, form.ButtonPlus, form.ButtonClear)
         Assert.Equal("", form.TextBox1.Text)
         Press(form, form.Button2, form.ButtonEquals)
@@ -81,6 +85,8 @@ Public Class CalculatorTests
         Assert.Equal("Units: Millimeters", form.StatusBarPanel1.Text)
         form.MenuItem5.PerformClick()
         Assert.Equal("=   69.5", form.TextBox1.Text)
+        ' Showing the value again adds nothing to the tape.
+        Assert.Equal(6, form.ListBox1.Items.Count)
 
         form.MenuItem4.PerformClick()
         form.MenuItem16.PerformClick()

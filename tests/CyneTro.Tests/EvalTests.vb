@@ -9,6 +9,14 @@ Public Class EvalTests
     End Sub
 
     <Fact>
+    Public Sub SignsAndExponentsStayWithTheirOperands()
+        Assert.Equal(13.0, parse("10-(2-5)"))
+        Assert.Equal(10.0, parse("10 - 0"))
+        ' Str writes large results with an uppercase exponent letter.
+        Assert.Equal(2.0E+15, parse("1E+15 * 2"))
+    End Sub
+
+    <Fact>
     Public Sub UnmatchedBracketGivesZero()
         Assert.Equal(0.0, parse("(2+3"))
     End Sub
