@@ -499,15 +499,15 @@ Partial Public Class Form1
         MenuItem33.Checked = GetSetting("TelreNix", "Calculator", "TopMost", "True")
         Me.TopMost = MenuItem33.Checked
 
-        strSize.Width = GetSetting("TelreNix", "Calculator", "SizeWidth", "0")
-        strSize.Height = GetSetting("TelreNix", "Calculator", "SizeHeight", "0")
+        savedSize.Width = GetSetting("TelreNix", "Calculator", "SizeWidth", "0")
+        savedSize.Height = GetSetting("TelreNix", "Calculator", "SizeHeight", "0")
         ' The default of 0 skips restoring the size. The position is restored only when X + Y is
         ' positive, so a position such as (-8, 5), whose sum is negative, is not applied.
-        If strSize.Width + strSize.Height > 0 Then Me.Size = strSize
+        If savedSize.Width + savedSize.Height > 0 Then Me.Size = savedSize
 
-        strLocation.X = CInt(GetSetting("TelreNix", "Calculator", "LocationX", "0"))
-        strLocation.Y = CInt(GetSetting("TelreNix", "Calculator", "LocationY", "0"))
-        If strLocation.X + strLocation.Y > 0 Then Me.Location = strLocation
+        savedLocation.X = CInt(GetSetting("TelreNix", "Calculator", "LocationX", "0"))
+        savedLocation.Y = CInt(GetSetting("TelreNix", "Calculator", "LocationY", "0"))
+        If savedLocation.X + savedLocation.Y > 0 Then Me.Location = savedLocation
 
 			' Button states are set only after every setting has been loaded.
 			fncButtonStates(eventSender, eventArgs)

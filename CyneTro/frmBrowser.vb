@@ -113,25 +113,25 @@ Public Class frmBrowser
 
         ' define the size
 
-        strSize.Width = CInt(GetSetting("TelreNix", "Browser", "SizeWidth", "0"))
-        strSize.Height = CInt(GetSetting("TelreNix", "Browser", "SizeHeight", "0"))
+        savedSize.Width = CInt(GetSetting("TelreNix", "Browser", "SizeWidth", "0"))
+        savedSize.Height = CInt(GetSetting("TelreNix", "Browser", "SizeHeight", "0"))
 
         ' A missing setting reads as "0", so on first run the sum is 0 and the designer size is
         ' kept.
-        If strSize.Width + strSize.Height > 0 Then
+        If savedSize.Width + savedSize.Height > 0 Then
 
-            Me.Size = strSize
+            Me.Size = savedSize
 
         End If
 
-        strLocation.X = CInt(GetSetting("TelreNix", "Browser", "LocationX", "0"))
-        strLocation.Y = CInt(GetSetting("TelreNix", "Browser", "LocationY", "0"))
+        savedLocation.X = CInt(GetSetting("TelreNix", "Browser", "LocationX", "0"))
+        savedLocation.Y = CInt(GetSetting("TelreNix", "Browser", "LocationY", "0"))
 
         ' The sum test skips the unsaved (0, 0), but a position such as (-20, 10) also sums below
         ' 1 and keeps the default location.
-        If strLocation.X + strLocation.Y > 0 Then
+        If savedLocation.X + savedLocation.Y > 0 Then
 
-            Me.Location = strLocation
+            Me.Location = savedLocation
 
         End If
 

@@ -6,8 +6,8 @@ Friend Module mdlGlobal
     Public frm_Browser As frmBrowser
     Public frm_Toolbox As frmToolbox
     Public frm_Purchase As frmPurchase
-    Public strSize As System.Drawing.Size
-    Public strLocation As System.Drawing.Point
+    Public savedSize As System.Drawing.Size
+    Public savedLocation As System.Drawing.Point
 
     Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
     Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
@@ -62,9 +62,9 @@ Friend Module mdlGlobal
     ''' input returns Nothing.
     ''' </summary>
     Public Function fncConvertDecimalToFeetAndInches(ByVal DecimalNumber As Object, Optional ByVal LargestDenominator As Long = 64, Optional ByVal IsDecimalFeet As Boolean = False) As String
-        Dim remainder, deg As Long
+        Dim remainder, divisor As Long
         Dim Feet, sFeet, sNumerator, temp As String
-        Dim x, numerator, denominator, whole_number As Long
+        Dim gcd, numerator, denominator, whole_number As Long
         Dim bolNegative As Boolean = False
 
 
@@ -95,18 +95,18 @@ Friend Module mdlGlobal
             numerator = CLng(Format(denominator * Math.Abs(DecimalNumber - whole_number), "0"))
 
             If numerator <> 0 Then
-                x = LargestDenominator
-                deg = numerator
-                ' This is Euclid's algorithm: x ends as the greatest common divisor, used to
+                gcd = LargestDenominator
+                divisor = numerator
+                ' This is Euclid's algorithm: gcd ends as the greatest common divisor, used to
                 ' reduce the fraction.
                 Do
-                    remainder = x Mod deg
-                    x = deg
-                    deg = remainder
+                    remainder = gcd Mod divisor
+                    gcd = divisor
+                    divisor = remainder
                 Loop While remainder <> 0
 
-                numerator = numerator \ x
-                denominator = denominator \ x
+                numerator = numerator \ gcd
+                denominator = denominator \ gcd
             End If
 
             ' A fraction that rounds up to a whole, such as 0.999 giving 64/64, carries into the
@@ -211,11 +211,11 @@ Friend Module mdlGlobal
     ''' exits.
     ''' </summary>
     Public Sub CheckForPreviousInstance()
-        For Each A As Process In Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName())
+        For Each proc As Process In Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName())
             'to check whether another process has the same process name,except the current process
-            If A.Id <> Process.GetCurrentProcess.Id() Then
+            If proc.Id <> Process.GetCurrentProcess.Id() Then
                 'get the handle of the window associated with the process
-                Dim handle As IntPtr = A.MainWindowHandle
+                Dim handle As IntPtr = proc.MainWindowHandle
                 Dim hwnd As Long = handle.ToInt32
 
                 Dim x As Long = OpenIcon(hwnd)
