@@ -831,12 +831,8 @@ Partial Public Class Form1
 
     Private Sub MenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click
 
-        ' Point is a structure. This moves the form to (0, 0), the top-left of the primary screen.
-        Dim tmpLocation As Point
-        tmpLocation.X = 0
-        tmpLocation.Y = 0
-
-        Me.Location = tmpLocation
+        ' This moves the form to (0, 0), the top-left of the primary screen.
+        Me.Location = New Point(0, 0)
 
     End Sub
 

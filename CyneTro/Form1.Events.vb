@@ -309,8 +309,8 @@ Partial Public Class Form1
 	
 	Private Sub ButtonInches_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ButtonInches.Click
 		
-		' Chr(34) is the double quote, used as the inch mark.
-		fncSendKey(Chr(34))
+		' The double quote is the inch mark.
+		fncSendKey(ControlChars.Quote)
 		
 	End Sub
 	

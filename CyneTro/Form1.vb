@@ -1,7 +1,6 @@
 Option Compare Text
 Option Explicit On 
 
-Imports fractions
 Imports System.Drawing.Printing
 Imports System.Resources
 Imports System.Math

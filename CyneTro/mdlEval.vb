@@ -125,7 +125,6 @@ err_parse:
             Else
                 If LCase(tmpchar) = "e" Then
                     num = num & "E" & GetNumFrom(count + 1, expr)
-                    count = Len(expr)
                 End If
                 count = Len(expr)
             End If
@@ -142,7 +141,7 @@ err_parse:
         ' For + and -, the second operand is read with its sign, and that sign decides the
         ' operation. "5-3" reads "-3", so it subtracts. If the whole string is one number, "" is
         ' returned to stop.
-        If sign <> "!" AndAlso (sign = "+" Or sign = "-") Then
+        If sign = "+" Or sign = "-" Then
             num1 = GetNumFrom(1, expr)
             If Len(num1) = Len(expr) Then
                 solveFor = ""

@@ -118,12 +118,12 @@ Friend Module mdlGlobal
             End If
 
             ' Feet are split off only above 12, so exactly 12 inches prints as 12".
-            If whole_number > 12 Then Feet = CStr((whole_number / 12))
+            If whole_number > 12 Then Feet = CStr(whole_number / 12)
 
-            If Feet Like "*.*" Then Feet = Left(Feet, CInt(InStr(1, Feet, ".")) - 1)
+            If Feet Like "*.*" Then Feet = Left(Feet, InStr(1, Feet, ".") - 1)
 
             If Feet <> "" Then
-                sFeet = CStr((whole_number - (CDbl(Val(Feet)) * 12)))
+                sFeet = CStr(whole_number - (Val(Feet) * 12))
             Else
                 If whole_number > 0 Then
                     sFeet = Trim(Str(whole_number))
@@ -134,7 +134,7 @@ Friend Module mdlGlobal
             If numerator > 0 Then sNumerator = Trim(Str(numerator)) & "/" & Trim(Str(denominator))
 
             If Feet <> "" Then temp = Feet & "'-"
-            temp = temp & sFeet & Chr(34)
+            temp = temp & sFeet & ControlChars.Quote
             If sNumerator <> "" Then temp = temp & sNumerator
             If bolNegative = True Then temp = "-" & temp
             fncConvertDecimalToFeetAndInches = temp
@@ -216,10 +216,9 @@ Friend Module mdlGlobal
             If proc.Id <> Process.GetCurrentProcess.Id() Then
                 'get the handle of the window associated with the process
                 Dim handle As IntPtr = proc.MainWindowHandle
-                Dim hwnd As Long = handle.ToInt32
 
-                Dim x As Long = OpenIcon(hwnd)
-                x = SetForegroundWindow(hwnd)
+                OpenIcon(handle)
+                SetForegroundWindow(handle)
 
                 Application.Exit()
             End If
