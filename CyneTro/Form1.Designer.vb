@@ -2,9 +2,9 @@ Imports System
 Imports System.Windows.Forms
 Imports System.Drawing
 Imports CHILKATCRYPT2Lib
-Imports AxCThtmlLib
+Imports AxCTHTMLLib
 Imports System.IO.File
-Imports CThtmlLib
+Imports CTHTMLLib
 Imports System.IO.StreamReader
 Imports System.Security.Cryptography
 
